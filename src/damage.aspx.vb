@@ -38,7 +38,7 @@ Partial Class Store_Damage
         div_systemDate.Value = New GenFunction().GetDateString(Date.Now.Date, "dd/MM/yyyy")
         hdn_outLetCode.Value = Session("OutletCode").ToString()
         dtOutlets = objStore.GetOutlets(Session("OutletCode").ToString())
-        div_outLetName.Value = dtOutlets(0)("OUC_DESC").ToString
+        div_outLetName.Value = dtOutlets.Rows(0)("OUC_DESC").ToString
         hdn_UserCode.Value = Session("UserCode").ToString()
     End Sub
 
@@ -423,8 +423,8 @@ Partial Class Store_Damage
                 objCriteria.DMC_SLNO = e.CommandArgument.ToString()
                 objCriteria.OU_CODE = Session("OutletCode").ToString()
                 dtValues = objDamage.GetDamageHistoryList(objCriteria)
-                txt_desc.Value = dtValues(0)("DMC_DESCRIPTION")
-                txt_Totalamount.Value = dtValues(0)("DMN_AMOUNT")
+                txt_desc.Value = dtValues.Rows(0)("DMC_DESCRIPTION")
+                txt_Totalamount.Value = dtValues.Rows(0)("DMN_AMOUNT")
                 dtEntryValue = objDamage.GetDamageEntryDetails(objCriteria)
                 Rptr_DamageItemView.DataSource = dtEntryValue
                 Rptr_DamageItemView.DataBind()

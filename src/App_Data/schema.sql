@@ -1,0 +1,67 @@
+-- The store's tables that Store/Damage.aspx reads and writes (PostgreSQL).
+CREATE TABLE IF NOT EXISTS HOSPITAL (
+    MH_CODE varchar(10) PRIMARY KEY,
+    MHC_NAME varchar(100) NOT NULL,
+    HOSPITALDECIMAL integer NOT NULL
+);
+CREATE TABLE IF NOT EXISTS OUTLET (
+    OU_CODE varchar(10) PRIMARY KEY,
+    OUC_DESC varchar(100) NOT NULL
+);
+-- ITC_MRPTYPE: Y = sold at MRP, N = not.
+CREATE TABLE IF NOT EXISTS ITEM (
+    IT_CODE varchar(20) PRIMARY KEY,
+    ITC_DESC varchar(200) NOT NULL,
+    ITC_MRPTYPE char(1) NOT NULL
+);
+-- Stock of each batch at each outlet, with its purchase rate.
+CREATE TABLE IF NOT EXISTS ITEM_STOCK (
+    OU_CODE varchar(10) NOT NULL REFERENCES OUTLET,
+    IT_CODE varchar(20) NOT NULL REFERENCES ITEM,
+    ITC_BATCHNO varchar(30) NOT NULL,
+    ITD_EXPDATE date,
+    ITN_PRATE numeric NOT NULL,
+    ITN_STOCK numeric NOT NULL,
+    PRIMARY KEY (OU_CODE, IT_CODE, ITC_BATCHNO)
+);
+-- Damage requests of the approval screen; DRC_STATUS A = approved, D = written off by a damage entry.
+CREATE TABLE IF NOT EXISTS DAMAGE_REQUEST (
+    DRC_SLNO serial PRIMARY KEY,
+    OU_CODE varchar(10) NOT NULL REFERENCES OUTLET,
+    DRC_DESCRIPTION varchar(40) NOT NULL,
+    DRN_AMOUNT numeric NOT NULL,
+    DRC_STATUS char(1) NOT NULL
+);
+CREATE TABLE IF NOT EXISTS DAMAGE_REQUEST_DETAIL (
+    DRC_SLNO integer NOT NULL REFERENCES DAMAGE_REQUEST,
+    DRN_ROWSLNO integer NOT NULL,
+    IT_CODE varchar(20) NOT NULL REFERENCES ITEM,
+    ITC_BATCHNO varchar(30) NOT NULL,
+    DRN_QTY numeric NOT NULL,
+    DRN_AMOUNT numeric NOT NULL,
+    PRIMARY KEY (DRC_SLNO, DRN_ROWSLNO)
+);
+-- Damage entries; DM_NO numbers the entries of each outlet, DMC_CANCEL N or Y.
+CREATE TABLE IF NOT EXISTS DAMAGE (
+    DMC_SLNO serial PRIMARY KEY,
+    OU_CODE varchar(10) NOT NULL REFERENCES OUTLET,
+    DM_NO integer NOT NULL,
+    DMC_DESCRIPTION varchar(40) NOT NULL,
+    DMD_DATE timestamp NOT NULL,
+    DMN_AMOUNT numeric NOT NULL,
+    DMC_CANCEL char(1) NOT NULL,
+    US_CODE varchar(20) NOT NULL,
+    MH_CODE varchar(10),
+    DRC_SLNO integer REFERENCES DAMAGE_REQUEST,
+    DMC_CANCEL_US_CODE varchar(20),
+    UNIQUE (OU_CODE, DM_NO)
+);
+CREATE TABLE IF NOT EXISTS DAMAGE_DETAIL (
+    DMC_SLNO integer NOT NULL REFERENCES DAMAGE,
+    DAN_ROWSLNO integer NOT NULL,
+    IT_CODE varchar(20) NOT NULL REFERENCES ITEM,
+    ITC_BATCHNO varchar(30) NOT NULL,
+    DAN_QTY numeric NOT NULL,
+    DAN_AMOUNT numeric NOT NULL,
+    PRIMARY KEY (DMC_SLNO, DAN_ROWSLNO)
+);
