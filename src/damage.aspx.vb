@@ -361,7 +361,7 @@ Partial Class Store_Damage
                 CType(footer.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value = ""
                 CType(footer.FindControl("txt_batchCode"), HtmlInputText).Value = ""
                 CType(footer.FindControl("txt_MedList"), HtmlInputText).Value = ""
-                CType(footer.FindControl("hdnFooterBatchCode"), HtmlInputHidden).Value = ""
+                CType(footer.FindControl("hdnFooterMedCode"), HtmlInputHidden).Value = ""
                 CType(footer.FindControl("txt_expDate"), HtmlInputText).Value = ""
                 CType(footer.FindControl("txt_qty"), HtmlInputText).Value = ""
                 CType(footer.FindControl("span_batchQty"), HtmlInputText).Value = ""
@@ -436,6 +436,7 @@ Partial Class Store_Damage
                 objCriteria.DMC_SLNO = e.CommandArgument.ToString()
                 objCriteria.OU_CODE = Session("OutletCode").ToString()
                 If objDamage.CancelDamageEntry(objCriteria) Then
+                    objCriteria.DMC_SLNO = Nothing
                     dtValues = objDamage.GetDamageHistoryList(objCriteria)
                     RptrDamageHistory.DataSource = dtValues
                     ShowMessage("Entry Canceled")
