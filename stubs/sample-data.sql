@@ -1,6 +1,6 @@
 -- Sample masters for trying the page (the start loads them into an empty database; tests make their own):
 -- one hospital, two outlets, medicines with batches in stock, one approved damage request.
-INSERT INTO HOSPITAL (MH_CODE, MHC_NAME, HOSPITALDECIMAL) VALUES ('MH01', 'City Hospital', 2);
+INSERT INTO HOSPITAL (MH_CODE, HOSPITALDECIMAL) VALUES ('MH01', 2);
 INSERT INTO OUTLET (OU_CODE, OUC_DESC) VALUES ('OU01', 'Main Pharmacy'), ('OU02', 'Ward Store');
 INSERT INTO ITEM (IT_CODE, ITC_DESC, ITC_MRPTYPE) VALUES
     ('IT001', 'Paracetamol 500mg Tablet', 'Y'),

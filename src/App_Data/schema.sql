@@ -1,7 +1,6 @@
 -- The store's tables that Store/Damage.aspx reads and writes (PostgreSQL).
 CREATE TABLE IF NOT EXISTS HOSPITAL (
     MH_CODE varchar(10) PRIMARY KEY,
-    MHC_NAME varchar(100) NOT NULL,
     HOSPITALDECIMAL integer NOT NULL
 );
 CREATE TABLE IF NOT EXISTS OUTLET (

@@ -124,7 +124,7 @@ Public Class TestData
     ' A new outlet "Tn" with medicines Tn-1 "Tn Paracetamol" (batch B1: 100 at 2.5; B2: none left) and Tn-2 "Tn Saline" (S1: 10 at 20).
     Public Shared Function NewOutlet() As String
         Dim sOutlet As String = "T" & Threading.Interlocked.Increment(iOutlets)
-        Scalar("INSERT INTO HOSPITAL VALUES ('MH01', 'Test Hospital', 3) ON CONFLICT DO NOTHING")
+        Scalar("INSERT INTO HOSPITAL VALUES ('MH01', 3) ON CONFLICT DO NOTHING")
         Scalar("INSERT INTO OUTLET VALUES (@p0, @p0 || ' Store'); INSERT INTO ITEM VALUES (@p0 || '-1', @p0 || ' Paracetamol', 'Y'), (@p0 || '-2', @p0 || ' Saline', 'N');" &
                "INSERT INTO ITEM_STOCK VALUES (@p0, @p0 || '-1', 'B1', '2027-06-30', 2.5, 100), (@p0, @p0 || '-1', 'B2', '2027-01-31', 2.5, 0), (@p0, @p0 || '-2', 'S1', '2028-01-31', 20, 10)", sOutlet)
         Return sOutlet
