@@ -165,6 +165,7 @@ Partial Class Store_Damage
                 End If
             Catch ex As Exception
                 objGFunc.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+                objGFunc.RunScript(Me, "ShowError('Error','Error While Loading');", False)
             End Try
         End If
     End Sub
@@ -429,6 +430,7 @@ Partial Class Store_Damage
                 Rptr_DamageItemView.DataSource = dtEntryValue
                 Rptr_DamageItemView.DataBind()
                 objGFunc.RunScript(Me, " $('#div_DamageList').hide();$('#div_DamageItemHistDetails').show();$('#div_damageHist').hide();", False)
+                SaveButton.Visible = False
             Case "DeleteRow"
                 objCriteria.DMC_SLNO = e.CommandArgument.ToString()
                 objCriteria.US_CODE = Session("UserCode").ToString()
@@ -445,6 +447,5 @@ Partial Class Store_Damage
                     ShowMessage("Error While Canceling")
                 End If
         End Select
-        SaveButton.Visible = False
     End Sub
 End Class
