@@ -29,7 +29,6 @@ Partial Class Store_Damage
         Dim objDamage As New DamageBLL
         Dim objStore As New GeneralStoreBLL
         Dim dtOutlets As New DataTable
-        Dim GFunc As New GenFunction
         Dim sSlNo As String
         sSlNo = objDamage.GetDamageSlno(Session("OutletCode").ToString())
         div_DamageId.Value = sSlNo
@@ -95,10 +94,7 @@ Partial Class Store_Damage
         Dim objCriteria As New DamageDto
         Dim objBLL As New DamageBLL
         Try
-            Dim txt_des As New HtmlInputText
-            txt_des.Value = txt_desc.Value
-            txt_des.Value = txt_des.Value.Replace("'", "")
-            objCriteria.DMC_DESCRIPTION = txt_des.Value
+            objCriteria.DMC_DESCRIPTION = txt_desc.Value.Replace("'", "")
             objCriteria.OU_CODE = Session("OutletCode").ToString().Trim()
             objCriteria.DM_NO = hdn_damageCode.Value
             objCriteria.DMD_DATE = Date.Now
@@ -107,19 +103,15 @@ Partial Class Store_Damage
             objCriteria.US_CODE = Session("UserCode").ToString()
             objCriteria.MH_CODE = CStr(Session("HoCode"))
             Dim i As Integer
-            Dim rowCount As Integer = 1
             For i = 0 To Rptr_DamageList.Items.Count - 1
-                Dim footer As Web.UI.Control = Rptr_DamageList.Controls(Rptr_DamageList.Controls.Count - 1).Controls(0)
                 If CType(Rptr_DamageList.Items(i).FindControl("hdnItemCancel"), HtmlInputHidden).Value <> "C" Then
                     Dim Item As New DamageItemDto
                     Item.IT_CODE = CType(Rptr_DamageList.Items(i).FindControl("hdnMedCode"), HtmlInputHidden).Value.Trim()
                     Item.ITC_BATCHNO = CType(Rptr_DamageList.Items(i).FindControl("hdnBatchCode"), HtmlInputHidden).Value.Trim()
                     Item.DAN_QTY = CType(Rptr_DamageList.Items(i).FindControl("hdnQty"), HtmlInputHidden).Value.Trim()
                     Item.DAN_AMOUNT = CType(Rptr_DamageList.Items(i).FindControl("hdnAmount"), HtmlInputHidden).Value.Trim()
-                    rowCount = rowCount + 1
                     objCriteria.DamageItem.Add(Item)
                 End If
-                footer = Nothing
             Next
             If Not IsNothing(Trim(Request("slno"))) And Len(Trim(Request("slno"))) > 0 Then
                 Return objBLL.InsertDamageEntryForOutLet(objCriteria, Request("slno").Trim())
@@ -142,7 +134,7 @@ Partial Class Store_Damage
                 Dim objBLL As New HospitalBLL
                 Dim objCriteria As New Criteria
                 objHos = objBLL.Retrieve(objCriteria)(0)
-                hfDecimalCount.Value = Convert.ToDecimal(objHos.HospitalDecimal)
+                hfDecimalCount.Value = objHos.HospitalDecimal
 
                 If Not IsNothing(Request("slno")) And Request("Status") = "A" And Request("PageFrom") = "DamageApproval" Then
                     Dim objCssd As New CssdBLL
@@ -434,8 +426,6 @@ Partial Class Store_Damage
             Case "DeleteRow"
                 objCriteria.DMC_SLNO = e.CommandArgument.ToString()
                 objCriteria.US_CODE = Session("UserCode").ToString()
-                objCriteria.OU_CODE = Session("OutletCode").ToString()
-                objCriteria.DMC_SLNO = e.CommandArgument.ToString()
                 objCriteria.OU_CODE = Session("OutletCode").ToString()
                 If objDamage.CancelDamageEntry(objCriteria) Then
                     objCriteria.DMC_SLNO = Nothing
